@@ -1,0 +1,49 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOpenDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSaveAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBrokenParts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCenterScreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHideWhenMinimized As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPartSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCustomize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SB1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblCurrentDatabase As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents PB1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ToolStrip_Vehicle As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbVehicle_Add As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbVehicle_Edit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbVehicle_Delete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents gbVehicle As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblOilMileage As System.Windows.Forms.Label
+    Friend WithEvents cmdSetupOil As System.Windows.Forms.Button
+    Friend WithEvents txtOMiles6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtOMiles5 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbVehicles As System.Windows.Forms.ComboBox
+    Friend WithEvents txtOMiles4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtOMiles3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtOMiles2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtOMiles1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdUpdateMileage As System.Windows.Forms.Button
+    Friend WithEvents txtVMiles6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVMiles5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVMiles4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVMiles3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVMiles2 As System.Windows.Forms.TextBox
+End Class
