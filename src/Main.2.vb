@@ -387,11 +387,11 @@ L0:
 
     End Sub
 
-    Private Sub DeleteHighlightedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DeleteHighlightedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTask_DeleteHighlighted.Click
         Call Delete_HighLightedTasks()
     End Sub
 
-    Private Sub TimerEngine_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerEngine_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerEngine.Tick
 
         Call picEngine.Refresh()
 
@@ -446,7 +446,7 @@ L0:
     End Sub
 
     'Main Form
-    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
 
         ' Nothing is restored without a loaded and selected vehicle, during a delete, or while the
         ' cursor shows the form busy.
@@ -528,7 +528,7 @@ L0:
         ' Enter is acted on in KeyDown. Swallowing its character here keeps it out of the box.
         If e.KeyChar = ChrW(13) Then e.Handled = True
     End Sub
-    Private Sub TimerSystemTray_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub TimerSystemTray_Tick(sender As System.Object, e As System.EventArgs) Handles TimerSystemTray.Tick
         Call ToolStripTextBox1.SelectAll()
         ' The timer is one-shot: it turns itself off after the first tick.
         TimerSystemTray.Enabled = False
@@ -717,7 +717,7 @@ L0:
         tsbPart_Find.ToolTipText = ""
     End Sub
 
-    Private Sub QuickFindToolStripMenuItem_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub QuickFindToolStripMenuItem_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles QuickFindToolStripMenuItem.CheckedChanged
 
         ' During a delete the find box is forced hidden, whatever the check state.
         If pbDeleteInProgress = True Then
@@ -746,7 +746,7 @@ L0:
 
     End Sub
 
-    Private Sub QuickFindOptionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub QuickFindOptionsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuickFindOptionsToolStripMenuItem.Click
         If pbDeleteInProgress = True Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
 

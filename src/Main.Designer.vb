@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Main
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1916,4 +1929,28 @@ Partial Class Main
         Me.PerformLayout()
 
     End Sub
+    Public WithEvents lstResults As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader23 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents QuickFindMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuQuickFindBrowser_Close As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QuickFindOptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripTextBox2 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TaskListMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCustomizeTaskView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTask_DeleteCompleted As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTask_DeleteHighlighted As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerSaveColumnSizes As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents Track_Opacity As System.Windows.Forms.TrackBar
+    Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAlwaysOnTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPart_Delete As System.Windows.Forms.ToolStripMenuItem
 End Class

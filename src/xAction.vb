@@ -150,7 +150,7 @@ Tryagain:
     Public Sub Load_PartListView()
         ' This collection is bound to lstPartList, so Clear and Add change that list view's own
         ' headers.
-        xPLV.PartListColumns = New ListView.ColumnHeaderCollection(Main.lstPartList)
+        xPLV.PartListColumns = Main.lstPartList.Columns
         xPLV.PartListColumns.Clear()
         Main.lstResults.Columns.Clear()
 
@@ -209,7 +209,7 @@ Tryagain:
     End Sub
 
     Public Sub Load_BrokenPartListView()
-        xBLV.PartListColumns = New ListView.ColumnHeaderCollection(frmPartsBroken.lstPartList)
+        xBLV.PartListColumns = frmPartsBroken.lstPartList.Columns
         xBLV.PartListColumns.Clear()
         frmPartsBroken.lstResults.Columns.Clear()
 
