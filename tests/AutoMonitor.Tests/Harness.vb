@@ -19,7 +19,7 @@ Module Harness
     Private Started As Boolean
     Private Steps As New Queue(Of Action(Of Form))
     Private Busy As New List(Of Form)
-    Private Done As New List(Of Form)
+    Private Done As New Dictionary(Of Form, Date)
     Private WithEvents Poll As New Timer With {.Interval = 50}
     Public Seen As New List(Of String)
     Private Failures As New List(Of String)
@@ -77,7 +77,6 @@ Module Harness
     End Sub
 
     Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
-        Done.RemoveAll(Function(f) Not f.Visible)
         If Steps.Count = 0 Then Poll.Enabled = False : Exit Sub
         If Date.Now > Deadline Then
             ' A window that never came, or never closed, fails the test instead of hanging it.
@@ -89,7 +88,8 @@ Module Harness
             Exit Sub
         End If
         For Each f As Form In Application.OpenForms
-            If f.Visible And f.Modal And Not Busy.Contains(f) And Not Done.Contains(f) Then
+            ' A window just answered gets time to close; one that stays open may be answered again.
+            If f.Visible And f.Modal And Not Busy.Contains(f) And (Not Done.ContainsKey(f) OrElse Date.Now > Done(f)) Then
                 Dim s As Action(Of Form) = Steps.Dequeue()
                 Busy.Add(f)
                 Seen.Add(f.Text)
@@ -103,7 +103,7 @@ Module Harness
                                                         f.Close()
                                                     Finally
                                                         Busy.Remove(f)
-                                                        Done.Add(f)
+                                                        Done(f) = Date.Now.AddMilliseconds(500)
                                                     End Try
                                                 End Sub))
                 Exit For
@@ -138,7 +138,7 @@ Module Harness
     End Function
 
     Sub AssertAllAnswered()
-        Assert.Empty(Failures)
+        Assert.True(Failures.Count = 0, String.Join("; ", Failures) & " seen: " & String.Join(", ", Seen))
         Assert.Equal(0, Steps.Count)
     End Sub
 
