@@ -27,7 +27,12 @@ Module Harness
 
     ''' <summary>Runs a handler of a form or module by name, as its event would.</summary>
     Sub Run(ByVal target As Object, ByVal handler As String, Optional ByVal e As Object = Nothing)
-        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(target, New Object() {target, e})
+        Run(target, target, handler, e)
+    End Sub
+
+    ''' <summary>The same, for a handler that reads which control sent the event.</summary>
+    Sub Run(ByVal sender As Object, ByVal target As Object, ByVal handler As String, ByVal e As Object)
+        target.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(target, New Object() {sender, e})
     End Sub
 
     Function TempFile(ByVal name As String) As String

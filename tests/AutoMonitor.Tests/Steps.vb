@@ -42,3 +42,53 @@ Module Steps
     End Function
 
 End Module
+
+Module PartSteps
+
+    ''' <summary>A vehicle with three parts, on the Parts tab as the user sees it.</summary>
+    Sub VehicleWithParts()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Forms.Main.TabControl2.SelectedTab = Forms.Main.Parts
+        AddPart("Brake Pads", 40, "50000")
+        AddPart("Alternator", 150, "51000")
+        AddPart("Battery", 90, "52000")
+    End Sub
+
+    Sub AddPart(ByVal name As String, ByVal price As Single, ByVal mileage As String)
+        Answer(Sub(f)
+                   With Forms.frmNewPart
+                       .txtPartName.Text = name
+                       .txtPrice.Text = FormatCurrency(price, 2)
+                       .txtValue.Text = FormatCurrency(price, 2)
+                       .txtStartingMileage.Text = mileage
+                   End With
+                   Press(f, "Create Part")
+               End Sub)
+        Run(Forms.Main, "tsbNewPart_Click")
+        Pump(100)
+        AssertAllAnswered()
+    End Sub
+
+    Sub SelectParts(ByVal ParamArray names() As String)
+        With Forms.Main.lstPartList
+            .SelectedItems.Clear()
+            For Each item As ListViewItem In .Items
+                If Array.IndexOf(names, item.Text) >= 0 Then item.Selected = True
+            Next
+        End With
+        Pump(100)
+    End Sub
+
+    Function PartNames() As String()
+        Return Forms.Main.lstPartList.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
+    Function InfoValue(ByVal label As String) As String
+        For Each item As ListViewItem In Forms.Main.lstPartInfo.Items.Cast(Of ListViewItem).Concat(Forms.Main.lstPartInfo2.Items.Cast(Of ListViewItem))
+            If item.Text = label & ":" Then Return item.SubItems(1).Text
+        Next
+        Return Nothing
+    End Function
+
+End Module
