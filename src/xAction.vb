@@ -1339,7 +1339,7 @@ BuildEmpty:
 
                     ' SubLine wraps oneline's sub-items, so this adds the date as the item's
                     ' second column.
-                    SubLine.Add(RowTask.Item("Date"))
+                    oneline.SubItems.Add(RowTask.Item("Date"))
 
                     'Load the task to the list view
                     If RowTask.Item("Completed") = False Then

@@ -60,6 +60,8 @@ Public Class MileageOilTaskTests
             .txtTask.Text = "Wash"
             Run(Forms.Main, "cmdAddTask_Click")
             Assert.Equal(2, xCV.NumberOfTasks)
+            ' Each task shows the date it was added.
+            Assert.Equal(CStr(Date.Today), .lstTasks.Items(0).SubItems(1).Text)
             Assert.True(CBool(Row("Tasks", "Task = 'Rotate tires'")("Priority")))
             .lstTasks.Items(0).Checked = True
             Assert.True(CBool(Row("Tasks", "Task = 'Rotate tires'")("Completed")))
