@@ -90,6 +90,8 @@ Public Class frmMarkOK
             txtDuration.Text = Format(xBP.Duration, "###,##0")
             txtWarn.Text = xBP.Warning
         End If
+        ' InfoValid asks a part with a duration for its warning, so the user must be able to give it.
+        txtWarn.Enabled = cbHasDuration.Checked
         ' DateInstalled must parse as a date, or Load throws.
         txtAge.Text = PartAge(CDate(txtDateInstalled.Text), Nothing)
         lblCreated.Text = xBP.Created

@@ -132,8 +132,8 @@ Public Class frmNewBrokenPart
             Exit Function
         End If
         ' Blank price, value and condition get defaults instead of failing validation.
-        If Me.txtPrice.Text = "" Then Me.txtPrice.Text = "$0.00"
-        If Me.txtValue.Text = "" Then Me.txtValue.Text = "$0.00"
+        If Me.txtPrice.Text = "" Then Me.txtPrice.Text = FormatCurrency(0, 2)
+        If Me.txtValue.Text = "" Then Me.txtValue.Text = FormatCurrency(0, 2)
         If Me.txtCondition.Text = "" Then Me.txtCondition.Text = "New"
         If Me.cbHasWarranty.Checked = True Then
             If Me.txtWarranty.Text = "None" Then
@@ -560,7 +560,7 @@ L0:
         txtPrice.Text = FormatCurrency(txtPrice.Text)
         Exit Sub
 L0:
-        txtPrice.Text = "$0.00"
+        txtPrice.Text = FormatCurrency(0, 2)
     End Sub
     Private Sub txtPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPrice.TextChanged
         On Error GoTo L0
@@ -569,7 +569,7 @@ L0:
         txtValue.Text = FormatCurrency(txtPrice.Text)
         Exit Sub
 L0:
-        txtValue.Text = "$0.00"
+        txtValue.Text = FormatCurrency(0, 2)
     End Sub
 #End Region
     'Start Value
@@ -579,7 +579,7 @@ L0:
         txtValue.Text = FormatCurrency(txtValue.Text)
         Exit Sub
 L0:
-        txtValue.Text = "$0.00"
+        txtValue.Text = FormatCurrency(0, 2)
     End Sub
 #End Region
     'Start StartingMileage

@@ -20,8 +20,8 @@ Public Class frmNewPart
         Else
             ' Blank money fields get defaults, so the CSng calls in cmdAdd_Click have text to
             ' convert.
-            If txtPrice.Text = "" Then txtPrice.Text = "$0.00"
-            If txtValue.Text = "" Then txtValue.Text = "$0.00"
+            If txtPrice.Text = "" Then txtPrice.Text = FormatCurrency(0, 2)
+            If txtValue.Text = "" Then txtValue.Text = FormatCurrency(0, 2)
             If txtCondition.Text = "" Then txtCondition.Text = "New"
             If cbHasWarranty.Checked = True Then
                 If txtWarranty.Text = "None" Then
@@ -402,7 +402,7 @@ L0:
             ' sign instead of parentheses. Unparseable input becomes "$0.00".
             txtPrice.Text = FormatCurrency(txtPrice.Text, 2, TriState.UseDefault, TriState.False)
         Catch ex As Exception
-            txtPrice.Text = "$0.00"
+            txtPrice.Text = FormatCurrency(0, 2)
         End Try
         ' A blank value takes the price, so entering only a price fills both.
         If txtValue.Text.Trim = "" Then txtValue.Text = txtPrice.Text
@@ -412,7 +412,7 @@ L0:
         txtValue.Text = FormatCurrency(txtValue.Text, 2, TriState.UseDefault, TriState.False)
         Exit Sub
 L0:
-        txtValue.Text = "$0.00"
+        txtValue.Text = FormatCurrency(0, 2)
     End Sub
     Private Sub txtStartingMileage_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStartingMileage.LostFocus
         With txtStartingMileage

@@ -43,7 +43,7 @@ Public Class frmNewVehicle
             Exit Function
         End If
         ' A blank price is stored as zero, not rejected.
-        If txtPrice.Text = "" Then txtPrice.Text = "$0.00"
+        If txtPrice.Text = "" Then txtPrice.Text = FormatCurrency(0, 2)
         If txtStartingMileage.Text = "" Then
             txtStartingMileage.Focus()
             ToolTip1.Active = True
@@ -240,12 +240,12 @@ Public Class frmNewVehicle
             ' xCV.Name is kept equal to the list name, which is what the combo box shows.
             xCV.Name = rowVehicleList("Name")
             rowVehicleList.AcceptChanges()
-            ' The edited vehicle is removed and added again at the end, then the old index is
-            ' selected again.
+            ' The edited vehicle is removed and added again, then selected again by its name: the
+            ' list is sorted, so a rename can move it away from the old index.
             CurrentSelectedVehicleIndex = Main.cmbVehicles.SelectedIndex
             Main.cmbVehicles.Items.RemoveAt(CurrentSelectedVehicleIndex)
             Main.cmbVehicles.Items.Add(xCV.Name)
-            Main.cmbVehicles.SelectedIndex = CurrentSelectedVehicleIndex
+            Main.cmbVehicles.SelectedItem = xCV.Name
             txtYear.Focus()
             xActivity.DataChanged = True
             If xCS.SaveChangesRealtime = True Then

@@ -170,7 +170,7 @@ Public Class frmOilChange
                     DR("LifeTime") = CSng(txtLifeTime.Text)
                     DR.AcceptChanges()
                     If gbCurrentOil.Enabled = True Then
-                        DR = DB.Tables("OilChanges").Select("Vehicle = " & xCV.ID)(0)
+                        DR = DB.Tables("OilChanges").Select("Vehicle = " & xCV.ID)(DB.Tables("OilChanges").Select("Vehicle = " & xCV.ID).Length - 1)
                         DR("DateInstalled") = txtOldDateInstalled.Text
                         DR("DateChanged") = txtDateChanged.Text
                         DR("StartingMileage") = CSng(txtOldStartingMileage.Text)

@@ -82,16 +82,17 @@ Module Harness
     End Sub
 
     Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
-        If Steps.Count = 0 Then Poll.Enabled = False : Exit Sub
         If Date.Now > Deadline Then
             ' A window that never came, or never closed, fails the test instead of hanging it.
-            Failures.Add("timed out with " & Steps.Count & " steps left")
-            Steps.Clear()
             For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
-                If f.Modal Then f.Close()
+                If f.Modal And f.Visible Then Failures.Add(f.Text & " left open") : f.Close()
             Next
+            If Steps.Count > 0 Then Failures.Add("timed out with " & Steps.Count & " steps left")
+            Steps.Clear()
+            Deadline = Date.Now.AddSeconds(30)
             Exit Sub
         End If
+        If Steps.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms
             ' A window just answered gets time to close; one that stays open may be answered again.
             If f.Visible And f.Modal And Not Busy.Contains(f) And (Not Done.ContainsKey(f) OrElse Date.Now > Done(f)) Then

@@ -1,0 +1,281 @@
+Public Class DialogTests
+
+    ''' <summary>The broken parts window of the current vehicle, opened from the main window.</summary>
+    Private Function Broken() As AutoMonitor.frmPartsBroken
+        Run(Forms.Main, "tsbBrokenParts_Click")
+        Pump(100)
+        Return Forms.frmPartsBroken
+    End Function
+
+    Private Sub SelectBroken(ByVal ParamArray names() As String)
+        With Forms.frmPartsBroken.lstPartList
+            .SelectedItems.Clear()
+            For Each item As ListViewItem In .Items
+                If Array.IndexOf(names, item.Text) >= 0 Then item.Selected = True
+            Next
+        End With
+        Pump(100)
+    End Sub
+
+    Private Sub AddBrokenPart(ByVal name As String, ByVal duration As String)
+        Answer(Sub(f)
+                   With Forms.frmNewBrokenPart
+                       .txtPartName.Text = name
+                       .txtPrice.Text = FormatCurrency(20, 2)
+                       .txtValue.Text = FormatCurrency(20, 2)
+                       .txtStartingMileage.Text = "50000"
+                       .txtEndingMileage.Text = "51000"
+                       .txtDateBroken.Text = CStr(Date.Today)
+                       If duration <> "" Then .cbHasDuration.Checked = True : .txtDuration.Text = duration
+                   End With
+                   Press(f, "Create")
+               End Sub)
+        Run(Forms.frmPartsBroken, "tsbNewPart_Click")
+        AssertAllAnswered()
+    End Sub
+
+    <Fact>
+    Sub OilEdit_WritesThePreviousOilIntoTheLastHistoryRow()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        SetupOil(51000)
+        SetupOil(52000)
+        TypeMileage("053000")
+        Run(Forms.Main, "cmdUpdateMileage_Click")
+        SetupOil(53000)
+        Answer(Button("Save"))
+        Run(Forms.Main, "cmdOilEdit_Click")
+        AssertAllAnswered()
+        Dim history() As DataRow = DB.Tables("OilChanges").Select("Vehicle = " & xCV.ID)
+        Assert.Equal(51000, CInt(history(0)("StartingMileage")))
+        Assert.Equal(52000, CInt(history(1)("StartingMileage")))
+    End Sub
+
+    <Fact>
+    Sub ModifyVehicle_ARenameThatMovesItInTheList_KeepsItShown()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        AddVehicle("1999", "Ford", "Ranger", 90000)
+        Answer(Sub(f)
+                   Forms.frmNewVehicle.txtYear.Text = "2009"
+                   Press(f, "Save")
+               End Sub)
+        Run(Forms.Main, "tsbVehicle_Edit_Click")
+        Pump()
+        AssertAllAnswered()
+        Assert.Equal("2009 Ford Ranger", Forms.Main.cmbVehicles.Text)
+        Assert.Equal("2009 Ford Ranger", xCV.Name)
+        Assert.Equal(90000, xCV.CurrentMileage)
+    End Sub
+
+    <Fact>
+    Sub BrokenPartWithADuration_CanBeRestored_WithTheWarningTheUserGives()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Broken()
+        AddBrokenPart("Timing Belt", "60000")
+        SelectBroken("Timing Belt")
+        Answer(Sub(f)
+                   Assert.True(Forms.frmMarkOK.txtWarn.Enabled)
+                   Forms.frmMarkOK.txtWarn.Text = "80"
+                   Press(f, "Restore")
+               End Sub, Button("Yes"))
+        Run(Forms.frmPartsBroken, "mnuRestorePart_Click")
+        AssertAllAnswered()
+        Assert.Empty(DB.Tables("BrokenParts").Rows)
+        Assert.Equal(80, CInt(Row("Parts", "PartName = 'Timing Belt'")("Warning")))
+        Assert.Equal(New String() {"Timing Belt"}, PartNames())
+        Forms.frmPartsBroken.Hide()
+    End Sub
+
+    <Fact>
+    Sub BrokenParts_AddEditCopyReplaceAndDelete()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Broken()
+        AddBrokenPart("Fuel Pump", "")
+        AddBrokenPart("Starter", "")
+        Assert.Equal(2, Forms.frmPartsBroken.lstPartList.Items.Count)
+        SelectBroken("Starter")
+        Answer(Sub(f)
+                   Forms.frmNewBrokenPart.txtPartName.Text = "Starter Motor"
+                   Press(f, "Save")
+               End Sub)
+        Run(Forms.frmPartsBroken, "tsbEditPart_Click")
+        AssertAllAnswered()
+        Assert.Equal(1, DB.Tables("BrokenParts").Select("PartName = 'Starter Motor'").Length)
+        SelectBroken("Starter Motor")
+        Answer(Button("Create"))
+        Run(Forms.frmPartsBroken, "tsbCopyPart_Click")
+        AssertAllAnswered()
+        Assert.Equal(2, DB.Tables("BrokenParts").Select("PartName = 'Starter Motor'").Length)
+        ' A replacement installs a new part and keeps the broken record.
+        SelectBroken("Fuel Pump")
+        Answer(Button("Create Part"), Button("Yes"))
+        Run(Forms.frmPartsBroken, "mnuReplacePart_Click")
+        AssertAllAnswered()
+        Assert.Equal(52000, CInt(Row("Parts", "PartName = 'Fuel Pump'")("StartingMileage")))
+        Assert.Equal(1, DB.Tables("BrokenParts").Select("PartName = 'Fuel Pump'").Length)
+        SelectBroken("Fuel Pump")
+        Answer(Button("Yes"))
+        Run(Forms.frmPartsBroken, "tsbDeletePart_Click")
+        SelectBroken("Starter Motor")
+        Answer(Button("Yes"))
+        Run(Forms.frmPartsBroken, "tsbDeletePart_Click")
+        AssertAllAnswered()
+        Assert.Empty(DB.Tables("BrokenParts").Rows)
+        Assert.Equal(0, xCV.NumberOfBrokenParts)
+        Forms.frmPartsBroken.Hide()
+    End Sub
+
+    <Fact>
+    Sub BrokenParts_SortValueFindAndItsToolbarDialogs()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        With Broken()
+            AddBrokenPart("Water Pump", "")
+            AddBrokenPart("Alternator", "")
+            Run(.lstPartList, Forms.frmPartsBroken, "lstPartList_ColumnClick", New ColumnClickEventArgs(0))
+            Assert.Equal("Alternator", .lstPartList.Items(0).Text)
+            SelectBroken("Water Pump", "Alternator")
+            Run(Forms.frmPartsBroken, "cmdValueParts_Click")
+            Assert.Equal(FormatCurrency(40, 2), .lstPartInfo.Items(2).SubItems(1).Text)
+            xCS.QuickSearchType = "Contains Text"
+            xCS.QuickSearchSingle = False
+            .QuickFindToolStripMenuItem.Checked = True
+            .txtFindPart.Text = "pump"
+            Run(Forms.frmPartsBroken, "tsbFind_Click")
+            Assert.Equal(1, .lstResults.Items.Count)
+            Assert.Equal("Water Pump", .lstPartList.SelectedItems(0).Text)
+            .QuickFindToolStripMenuItem.Checked = False
+            Answer(Button("Done"), Sub(f)
+                                       Assert.Equal("TabPage3", Forms.frmCustomize.TabControl1.SelectedTab.Name)
+                                       Press(f, "OK")
+                                   End Sub)
+            Run(Forms.frmPartsBroken, "tsbPartSetup_Click")
+            Run(Forms.frmPartsBroken, "tsbPartView_Click")
+            AssertAllAnswered()
+            .Hide()
+        End With
+    End Sub
+
+    <Fact>
+    Sub PartSetup_CategoriesManufacturersAndVendors_ReachTheNewPartForm()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Answer(Sub(f)
+                   With Forms.frmPartSetup
+                       .txtCategory.Text = "Brakes" : .cmdCategory.PerformClick()
+                       .txtCategory.Text = "Engine" : .cmdCategory.PerformClick()
+                       .txtManufacturer.Text = "Bosch" : .cmdManufacturer.PerformClick()
+                       .lstCategories.Focus()
+                       .lstCategories.SelectedItem = "Engine"
+                       Run(Forms.frmPartSetup, "lstCategories_KeyDown", New KeyEventArgs(Keys.Delete))
+                       .cmdNewVendor.PerformClick()
+                       .lstVendors.Items(0).Selected = True
+                       .cmdEditVendor.PerformClick()
+                       .txtFind.Text = "Parts"
+                       .cmdFind.PerformClick()
+                       Assert.Equal("Parts Plus", .lstVendors.SelectedItems(0).Text)
+                       Assert.Equal("555-0100", .lstVendors.SelectedItems(0).SubItems(2).Text)
+                   End With
+                   Press(f, "Done")
+               End Sub,
+               Sub(f)
+                   Forms.frmNewVendor.txtVendor.Text = "Parts Plus"
+                   Forms.frmNewVendor.txtLocation.Text = "Main Street"
+                   Press(f, "Add")
+               End Sub,
+               Sub(f)
+                   Forms.frmNewVendor.txtContact.Text = "555-0100"
+                   Press(f, "Save")
+               End Sub)
+        Run(Forms.Main, "tsbPartSetup_Click")
+        AssertAllAnswered()
+        Assert.Equal(New Object() {"Brakes"}, DB.Tables("PartCategories").Rows.Cast(Of DataRow).Select(Function(r) r("Category")).ToArray())
+        ' The new part form offers them; its warranty and duration boxes are stored.
+        Answer(Sub(f)
+                   With Forms.frmNewPart
+                       Assert.Equal(New Object() {"Brakes"}, .txtPartType.Items.Cast(Of Object).ToArray())
+                       Assert.True(.txtManufacturer.Items.Contains("Bosch"))
+                       Assert.True(.txtVendors.Items.Contains("Parts Plus"))
+                       .txtPartName.Text = "Rotors"
+                       .txtPartType.Text = "Brakes"
+                       .cbHasWarranty.Checked = True
+                       .txtWarranty.Text = "1 Year"
+                       .txtDatePurchased.Text = CStr(Date.Today)
+                       .cbHasDuration.Checked = True
+                       .txtDuration.Text = "30000"
+                       .txtWarn.Text = "80"
+                   End With
+                   Press(f, "Create Part")
+               End Sub)
+        Run(Forms.Main, "tsbNewPart_Click")
+        AssertAllAnswered()
+        With Row("Parts", "PartName = 'Rotors'")
+            Assert.True(CBool(.Item("HasWarranty")) And CBool(.Item("HasDuration")))
+            Assert.Equal(30000, CInt(.Item("Duration")))
+        End With
+        Assert.Equal(New String() {"Rotors"}, PartNames())
+    End Sub
+
+    <Fact>
+    Sub Customize_ColumnsAndTaskList_ApplyToTheWindowsAndSurviveARestart()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Dim before As Integer = Forms.Main.lstPartList.Columns.Count
+        Answer(Sub(f)
+                   With Forms.frmCustomize
+                       .lstColumns_All.SelectedItem = "Vendor"
+                       .cmdMoveTo_PartList.PerformClick()
+                       .rbGroupingTaskList.PerformClick()
+                   End With
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "tsbPartView_Click")
+        AssertAllAnswered()
+        Assert.Equal(before + 1, Forms.Main.lstPartList.Columns.Count)
+        Assert.True(Forms.Main.lstTasks.ShowGroups)
+        Call LoadSettings()
+        Assert.Equal("Vendor", Forms.Main.lstPartList.Columns(before).Text)
+        Assert.False(xCS.TaskListStandard)
+        ' Back to the standard view for the other tests.
+        Answer(Sub(f)
+                   Forms.frmCustomize.rbStandardTaskList.PerformClick()
+                   Forms.frmCustomize.lstColumns_PartList.SelectedItem = "Vendor"
+                   Forms.frmCustomize.cmdDeleteFrom_PartList.PerformClick()
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuCustomize_Click")
+        AssertAllAnswered()
+        Assert.Equal(before, Forms.Main.lstPartList.Columns.Count)
+    End Sub
+
+    <Fact>
+    Sub Options_AreWrittenAndAct()
+        Dim path As String = Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        Answer(Sub(f)
+                   Forms.frmOptions.rbSaveChangesRealtime.Checked = True
+                   Forms.frmOptions.cbRememberWindowPos.Checked = True
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuOptions_Click")
+        AssertAllAnswered()
+        Assert.True(CBool(RegOptions.GetValue("SaveChangesRealtime")))
+        Assert.True(CBool(RegOptions.GetValue("RememberWindowPosition")))
+        ' With realtime saving on, a new task is in the file at once.
+        Forms.Main.txtTask.Text = "Check tire pressure"
+        Run(Forms.Main, "cmdAddTask_Click")
+        Assert.Contains("Check tire pressure", IO.File.ReadAllText(path))
+        Answer(Sub(f)
+                   Forms.frmOptions.rbSaveChangesManually.Checked = True
+                   Forms.frmOptions.cbRememberWindowPos.Checked = False
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuOptions_Click")
+        AssertAllAnswered()
+        Assert.False(xCS.SaveChangesRealtime)
+    End Sub
+
+End Class
