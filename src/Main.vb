@@ -85,6 +85,8 @@ Partial Public Class Main
         pbStartupComplete = True
         ' ActivateConnection ran before startup was complete, so the remembered tab is chosen now.
         If Not IsNothing(DB) And xCS.RememberLastVehicle And xCS.RememberLastVehicleWindow Then Call Select_LastVehicleWindow()
+        ' A new version is looked for once, when the window has had time to come up.
+        Call Updater.CheckUpdates(5000)
     End Sub
 
     Public Sub SaveDatabase()

@@ -87,7 +87,7 @@ Public Class Updater
                     dlgSave.Filter = "Zip File (*.zip)|*.zip"
                     If dlgSave.ShowDialog = Windows.Forms.DialogResult.OK Then
                         strUpdateSaveFile = dlgSave.FileName
-                        My.Computer.Network.DownloadFile(strUpdateURL, dlgSave.FileName, "", "", True, 30000, True)
+                        My.Computer.Network.DownloadFile(strUpdateURL, dlgSave.FileName, "", "", False, 30000, True)
                         MsgBox(My.Application.Info.Title & " v" & strUpdateVersion & " was saved to the following location:" & vbNewLine & strUpdateSaveFile, MsgBoxStyle.Information)
                     End If
                 Catch ex As Exception

@@ -46,6 +46,9 @@ Module Harness
         Dim path As String = TempFile("test.amd")
         Failures.Clear()
         Seen.Clear()
+        ' A window nobody answers is closed after the deadline, so no test hangs.
+        Deadline = Date.Now.AddSeconds(60)
+        Poll.Enabled = True
         CreateDatabase(path)
         If Not Started Then
             Call LoadSettings()
@@ -69,6 +72,14 @@ Module Harness
         Do While Date.Now < t
             Application.DoEvents()
             Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Pumps until the condition holds, for at most the given seconds.</summary>
+    Sub PumpUntil(ByVal condition As Func(Of Boolean), ByVal seconds As Integer)
+        Dim t As Date = Date.Now.AddSeconds(seconds)
+        Do Until condition() Or Date.Now > t
+            Pump(100)
         Loop
     End Sub
 
