@@ -263,7 +263,7 @@ Public Class frmOptions
 
     End Sub
 
-    Private Sub cmbSearchType_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearchType.TextChanged
+    Private Sub cmbSearchType_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSearchType.TextChanged, cmbSearchType.SelectedIndexChanged
 
         xNew.QuickSearchType = cmbSearchType.Text
 

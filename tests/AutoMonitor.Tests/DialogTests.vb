@@ -278,4 +278,34 @@ Public Class DialogTests
         Assert.False(xCS.SaveChangesRealtime)
     End Sub
 
+    <Fact>
+    Sub Options_QuickFindSearchType_PickedFromTheList_IsTaken()
+        VehicleWithParts()
+        Dim applyEnabled As Boolean, shown As String = ""
+        Answer(Sub(f)
+                   Forms.frmOptions.cmbSearchType.SelectedItem = "Begins With"
+                   applyEnabled = Forms.frmOptions.cmdApply.Enabled
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuOptions_Click")
+        AssertAllAnswered()
+        Assert.True(applyEnabled)
+        Assert.Equal("Begins With", xCS.QuickSearchType)
+        Forms.Main.txtFindPart.Text = "tor"
+        Answer(Button("OK"))
+        Run(Forms.Main, "tsbFind_Click")
+        AssertAllAnswered()
+        Assert.Equal("Quick Find", Seen.Last())
+        Forms.Main.txtFindPart.Text = "alt"
+        Run(Forms.Main, "tsbFind_Click")
+        Assert.Equal(New String() {"Alternator"}, Forms.Main.lstPartList.SelectedItems.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+        Answer(Sub(f)
+                   shown = Forms.frmOptions.cmbSearchType.Text
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuOptions_Click")
+        AssertAllAnswered()
+        Assert.Equal("Begins With", shown)
+    End Sub
+
 End Class
