@@ -429,6 +429,11 @@ Partial Public Class Main
         If xCS.SaveChangesRealtime = True Then Call SaveDatabase()
     End Sub
 
+    Private Sub lstTasks_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstTasks.KeyDown
+        ' Delete does what the list's menu item "Delete Highlighted" does.
+        If e.KeyCode = Keys.Delete Then Call Delete_HighLightedTasks()
+    End Sub
+
     Private Sub mnuTask_DeleteCompleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTask_DeleteCompleted.Click
         Call Delete_CompletedTasks()
     End Sub

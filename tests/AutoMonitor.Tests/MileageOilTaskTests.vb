@@ -78,4 +78,27 @@ Public Class MileageOilTaskTests
         End With
     End Sub
 
+    <Fact>
+    Sub Tasks_DeleteKey_DeletesTheHighlightedTasks()
+        Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        With Forms.Main
+            .TabControl2.SelectedTab = .Tasks
+            Pump()
+            For Each t As String In New String() {"Rotate tires", "Wash", "Wax"}
+                .txtTask.Text = t
+                Run(Forms.Main, "cmdAddTask_Click")
+            Next
+            Run(Forms.Main, "mnuSave_Click")
+            .lstTasks.Items(0).Selected = True
+            .lstTasks.Items(2).Selected = True
+            Run(Forms.Main, "lstTasks_KeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Equal(1, .lstTasks.Items.Count)
+            Assert.Equal("Wash", CStr(DB.Tables("Tasks").Rows(0)("Task")))
+            Assert.Equal(1, DB.Tables("Tasks").Rows.Count)
+            Assert.Equal(1, xCV.NumberOfTasks)
+            Assert.True(xActivity.DataChanged)
+        End With
+    End Sub
+
 End Class
