@@ -165,6 +165,9 @@ Partial Public Class Main
                 Case MsgBoxResult.Yes : Call SaveDatabase()
                 Case MsgBoxResult.Cancel : e.Cancel = True : Exit Sub
             End Select
+        ElseIf xActivity.DataChanged = False And Not IsNothing(DB) Then
+            ' Nothing is pending, but the vehicle chosen last lives in the file's Settings table.
+            Call SaveDatabase()
         End If
         ' A minimized or maximized window keeps the last normal bounds in the registry.
         If Me.WindowState = FormWindowState.Normal Then

@@ -54,4 +54,32 @@ Public Class VehicleTests
         Assert.Equal("2", CStr(RegSettings.GetValue("LastVehicleWindow")))
     End Sub
 
+    <Fact>
+    Sub LastVehicle_ChosenBeforeExit_IsSelectedAtTheNextStart()
+        Dim path As String = Fresh()
+        AddVehicle("2004", "Honda", "Civic", 52000)
+        AddVehicle("1999", "Ford", "Ranger", 90000)
+        Forms.Main.cmbVehicles.SelectedItem = "2004 Honda Civic"
+        Pump()
+        Run(Forms.Main, "mnuSave_Click")
+        ' Only another vehicle is chosen: the close keeps it without asking.
+        Forms.Main.cmbVehicles.SelectedItem = "1999 Ford Ranger"
+        Pump()
+        Run(Forms.Main, "Main_FormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
+        AssertAllAnswered()
+        Run(Forms.Main, "Main_Load", EventArgs.Empty)
+        Pump()
+        Assert.Equal("1999 Ford Ranger", Forms.Main.cmbVehicles.Text)
+        ' Answering No to the question writes nothing.
+        Dim before As String = IO.File.ReadAllText(path)
+        Forms.Main.cmbVehicles.SelectedItem = "2004 Honda Civic"
+        Pump()
+        Forms.Main.txtTask.Text = "Wash"
+        Run(Forms.Main, "cmdAddTask_Click")
+        Answer(Button("No"))
+        Run(Forms.Main, "Main_FormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
+        AssertAllAnswered()
+        Assert.Equal(before, IO.File.ReadAllText(path))
+    End Sub
+
 End Class
