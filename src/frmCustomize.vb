@@ -647,15 +647,16 @@ ErrTrap:
         Next
 
         ' Leading and trailing "<< Space >>" entries are trimmed from the side panels before
-        ' saving. Example: [Space, A, Space, B, Space] is saved as [A, Space, B].
-        While Not (lstColumns_PartInfo1.Items(0) <> "<< Space >>" And lstColumns_PartInfo1.Items(lstColumns_PartInfo1.Items.Count - 1) <> "<< Space >>")
+        ' saving. Example: [Space, A, Space, B, Space] is saved as [A, Space, B], and a panel of
+        ' spaces only is saved empty.
+        While lstColumns_PartInfo1.Items.Count > 0 AndAlso Not (lstColumns_PartInfo1.Items(0) <> "<< Space >>" And lstColumns_PartInfo1.Items(lstColumns_PartInfo1.Items.Count - 1) <> "<< Space >>")
             If lstColumns_PartInfo1.Items(0) = "<< Space >>" Then lstColumns_PartInfo1.Items.RemoveAt(0)
-            If lstColumns_PartInfo1.Items(lstColumns_PartInfo1.Items.Count - 1) = "<< Space >>" Then lstColumns_PartInfo1.Items.RemoveAt(lstColumns_PartInfo1.Items.Count - 1)
+            If lstColumns_PartInfo1.Items.Count > 0 AndAlso lstColumns_PartInfo1.Items(lstColumns_PartInfo1.Items.Count - 1) = "<< Space >>" Then lstColumns_PartInfo1.Items.RemoveAt(lstColumns_PartInfo1.Items.Count - 1)
         End While
 
-        While Not (lstColumns_PartInfo2.Items(0) <> "<< Space >>" And lstColumns_PartInfo2.Items(lstColumns_PartInfo2.Items.Count - 1) <> "<< Space >>")
+        While lstColumns_PartInfo2.Items.Count > 0 AndAlso Not (lstColumns_PartInfo2.Items(0) <> "<< Space >>" And lstColumns_PartInfo2.Items(lstColumns_PartInfo2.Items.Count - 1) <> "<< Space >>")
             If lstColumns_PartInfo2.Items(0) = "<< Space >>" Then lstColumns_PartInfo2.Items.RemoveAt(0)
-            If lstColumns_PartInfo2.Items(lstColumns_PartInfo2.Items.Count - 1) = "<< Space >>" Then lstColumns_PartInfo2.Items.RemoveAt(lstColumns_PartInfo2.Items.Count - 1)
+            If lstColumns_PartInfo2.Items.Count > 0 AndAlso lstColumns_PartInfo2.Items(lstColumns_PartInfo2.Items.Count - 1) = "<< Space >>" Then lstColumns_PartInfo2.Items.RemoveAt(lstColumns_PartInfo2.Items.Count - 1)
         End While
 
 
@@ -695,14 +696,14 @@ ErrTrap:
             RegBI2.DeleteValue(CStr(i))
         Next
 
-        While Not (lstColumns_BrokenPartInfo1.Items(0) <> "<< Space >>" And lstColumns_BrokenPartInfo1.Items(lstColumns_BrokenPartInfo1.Items.Count - 1) <> "<< Space >>")
+        While lstColumns_BrokenPartInfo1.Items.Count > 0 AndAlso Not (lstColumns_BrokenPartInfo1.Items(0) <> "<< Space >>" And lstColumns_BrokenPartInfo1.Items(lstColumns_BrokenPartInfo1.Items.Count - 1) <> "<< Space >>")
             If lstColumns_BrokenPartInfo1.Items(0) = "<< Space >>" Then lstColumns_BrokenPartInfo1.Items.RemoveAt(0)
-            If lstColumns_BrokenPartInfo1.Items(lstColumns_BrokenPartInfo1.Items.Count - 1) = "<< Space >>" Then lstColumns_BrokenPartInfo1.Items.RemoveAt(lstColumns_BrokenPartInfo1.Items.Count - 1)
+            If lstColumns_BrokenPartInfo1.Items.Count > 0 AndAlso lstColumns_BrokenPartInfo1.Items(lstColumns_BrokenPartInfo1.Items.Count - 1) = "<< Space >>" Then lstColumns_BrokenPartInfo1.Items.RemoveAt(lstColumns_BrokenPartInfo1.Items.Count - 1)
         End While
 
-        While Not (lstColumns_BrokenPartInfo2.Items(0) <> "<< Space >>" And lstColumns_BrokenPartInfo2.Items(lstColumns_BrokenPartInfo2.Items.Count - 1) <> "<< Space >>")
+        While lstColumns_BrokenPartInfo2.Items.Count > 0 AndAlso Not (lstColumns_BrokenPartInfo2.Items(0) <> "<< Space >>" And lstColumns_BrokenPartInfo2.Items(lstColumns_BrokenPartInfo2.Items.Count - 1) <> "<< Space >>")
             If lstColumns_BrokenPartInfo2.Items(0) = "<< Space >>" Then lstColumns_BrokenPartInfo2.Items.RemoveAt(0)
-            If lstColumns_BrokenPartInfo2.Items(lstColumns_BrokenPartInfo2.Items.Count - 1) = "<< Space >>" Then lstColumns_BrokenPartInfo2.Items.RemoveAt(lstColumns_BrokenPartInfo2.Items.Count - 1)
+            If lstColumns_BrokenPartInfo2.Items.Count > 0 AndAlso lstColumns_BrokenPartInfo2.Items(lstColumns_BrokenPartInfo2.Items.Count - 1) = "<< Space >>" Then lstColumns_BrokenPartInfo2.Items.RemoveAt(lstColumns_BrokenPartInfo2.Items.Count - 1)
         End While
 
         For i = 0 To lstColumns_BrokenPartList.Items.Count - 1

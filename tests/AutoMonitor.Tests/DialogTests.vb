@@ -252,6 +252,40 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Sub Customize_AnInfoPanelOfSpacesOnly_IsSavedEmpty()
+        Fresh()
+        Answer(Sub(f)
+                   With Forms.frmCustomize
+                       .lstColumns_All.SelectedItem = "<< Space >>"
+                       .cmdMoveTo_PartInfo2.PerformClick()
+                       For i As Integer = 2 To .lstColumns_PartInfo2.Items.Count
+                           .lstColumns_PartInfo2.SelectedIndex = 0
+                           .cmdDeleteFrom_PartInfo2.PerformClick()
+                       Next
+                       .TabControl1.SelectedTab = .TabPage3
+                       .lstColumns_BrokenAll.SelectedItem = "<< Space >>"
+                       .cmdMoveTo_BrokenPartInfo2.PerformClick()
+                       For i As Integer = 2 To .lstColumns_BrokenPartInfo2.Items.Count
+                           .lstColumns_BrokenPartInfo2.SelectedIndex = 0
+                           .cmdDeleteFrom_BrokenPartInfo2.PerformClick()
+                       Next
+                       Assert.Equal(1, .lstColumns_PartInfo2.Items.Count)
+                       Assert.Equal(1, .lstColumns_BrokenPartInfo2.Items.Count)
+                   End With
+                   Press(f, "OK")
+               End Sub)
+        Run(Forms.Main, "mnuCustomize_Click")
+        AssertAllAnswered()
+        Assert.Equal(-1, CInt(RegColumnSettings.GetValue("PartInfo2Count")))
+        Assert.Equal(-1, CInt(RegColumnSettings.GetValue("BrokenPartInfo2Count")))
+        Assert.Equal(0, xPLV.PartListColumns_Info2.Items.Count)
+        ' Back to the default panels for the other tests.
+        RegColumnSettings.DeleteValue("PartInfo2Count")
+        RegColumnSettings.DeleteValue("BrokenPartInfo2Count")
+        Call LoadSettings()
+    End Sub
+
+    <Fact>
     Sub Options_AreWrittenAndAct()
         Dim path As String = Fresh()
         AddVehicle("2004", "Honda", "Civic", 52000)
