@@ -43,8 +43,8 @@ Public Class frmNewVendor
                 For index = 0 To .Items.Count - 1
                     ' Case-insensitive match on both name and location, so the same name at a
                     ' different location can be added.
-                    If UCase(txtVendor.Text) = UCase(.Items(index).Text) And _
-                        UCase(txtLocation.Text) = UCase(.Items(index).SubItems(1).Text) Then
+                    If UCase(Trim(txtVendor.Text)) = UCase(.Items(index).Text) And _
+                        UCase(Trim(txtLocation.Text)) = UCase(.Items(index).SubItems(1).Text) Then
                         txtVendor.Focus()
                         ToolTip1.Active = True
                         ToolTip1.Show("Vendor already exists", txtVendor)
@@ -83,12 +83,13 @@ Public Class frmNewVendor
             'make sure new vendor does not already exist
             With frmPartSetup.lstVendors
                 For index = 0 To .Items.Count - 1
-                    ' The selected item is the vendor being edited, so it is skipped. Only the
-                    ' name is compared here, so an edit is rejected if any other vendor has the
-                    ' same name, whatever its location.
+                    ' The selected item is the vendor being edited, so it is skipped. As in Add,
+                    ' name and location are compared, so the same name at another location is
+                    ' allowed.
                     If .Items(index).Selected = False Then
 
-                        If UCase(txtVendor.Text) = UCase(.Items(index).Text) Then
+                        If UCase(Trim(txtVendor.Text)) = UCase(.Items(index).Text) And _
+                            UCase(Trim(txtLocation.Text)) = UCase(.Items(index).SubItems(1).Text) Then
                             txtVendor.Focus()
                             ToolTip1.Active = True
                             ToolTip1.Show("Vendor already exists", txtVendor)

@@ -51,7 +51,7 @@ Public Class frmPartSetup
             For nCount = 0 To lstCategories.Items.Count - 1
                 ' The duplicate check ignores case and compares against the list, which mirrors
                 ' the table.
-                If UCase(txtCategory.Text) = UCase(lstCategories.Items.Item(nCount)) Then
+                If UCase(Trim(txtCategory.Text)) = UCase(lstCategories.Items.Item(nCount)) Then
                     MsgBox("Category already exists", MsgBoxStyle.Information, "Existing Category")
                     txtCategory.Focus()
                     txtCategory.SelectAll()
@@ -167,7 +167,7 @@ Public Class frmPartSetup
             ' is it a duplicate?
             Dim nCount As Integer
             For nCount = 0 To lstManufacturers.Items.Count - 1
-                If UCase(txtManufacturer.Text) = UCase(lstManufacturers.Items.Item(nCount)) Then
+                If UCase(Trim(txtManufacturer.Text)) = UCase(lstManufacturers.Items.Item(nCount)) Then
                     MsgBox("Manufacturer already exists", MsgBoxStyle.Information, "Existing Manufacturer")
                     txtManufacturer.Focus()
                     txtManufacturer.SelectAll()
@@ -293,9 +293,8 @@ Public Class frmPartSetup
         If lstVendors.SelectedItems.Count = 0 Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         Dim xRow As DataRow
-        ' The vendor is found by its Vendor and Location text, not by the ID kept in the item's
-        ' Tag.
-        xRow = xDeclare.DB.Tables("Vendors").Select("Vendor = '" & Replace(lstVendors.SelectedItems.Item(0).Text, "'", "''") & "' AND Location = '" & Replace(lstVendors.SelectedItems.Item(0).SubItems(1).Text, "'", "''") & "'")(0)
+        ' The vendor is found by the row ID kept in the item's Tag.
+        xRow = xDeclare.DB.Tables("Vendors").Rows.Find(lstVendors.SelectedItems.Item(0).Tag)
         frmNewVendor.txtVendor.Text = xRow("Vendor")
         frmNewVendor.txtLocation.Text = xRow("Location")
         frmNewVendor.txtContact.Text = xRow("Contact")
@@ -312,9 +311,8 @@ Public Class frmPartSetup
 
         If lstVendors.SelectedItems.Count = 0 Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
-        ' This uses the same Vendor and Location lookup as Edit, and only the first matching row
-        ' is deleted.
-        xDeclare.DB.Tables("Vendors").Select("Vendor = '" & Replace(lstVendors.SelectedItems.Item(0).Text, "'", "''") & "' AND Location = '" & Replace(lstVendors.SelectedItems.Item(0).SubItems(1).Text, "'", "''") & "'")(0).Delete()
+        ' This uses the same row ID lookup as Edit.
+        xDeclare.DB.Tables("Vendors").Rows.Find(lstVendors.SelectedItems.Item(0).Tag).Delete()
         xDeclare.DB.Tables("Vendors").AcceptChanges()
         xDeclare.xActivity.DataChanged = True
         If xDeclare.xCS.SaveChangesRealtime = True Then Main.SaveDatabase()
@@ -333,8 +331,8 @@ Public Class frmPartSetup
             Exit Sub
         End If
         Dim nStart As Integer = 0
-        '' start at the beginning or where we left off
-        If lstVendors.SelectedItems.Count > 0 Then nStart = lstVendors.SelectedItems(0).Index
+        '' start at the beginning or just after where we left off
+        If lstVendors.SelectedItems.Count > 0 Then nStart = lstVendors.SelectedItems(0).Index + 1
         ' search
         On Error GoTo NotFound
         ' FindItemWithText matches by prefix, ignoring case, across the Location and Contact

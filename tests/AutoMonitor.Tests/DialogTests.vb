@@ -220,6 +220,52 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Sub PartSetup_Vendors_OfOneName_AreEditedAndDeletedByTheirOwnRow()
+        Fresh()
+        ' A file may hold one vendor twice, with another contact.
+        DB.Tables("Vendors").Rows.Add(Nothing, "Parts Plus", "Oak Avenue", "555-0101")
+        DB.Tables("Vendors").Rows.Add(Nothing, "Parts Plus", "Oak Avenue", "555-0102")
+        DB.AcceptChanges()
+        Dim pick = Sub(key As String)
+                       For Each item As ListViewItem In Forms.frmPartSetup.lstVendors.Items
+                           item.Selected = item.SubItems(1).Text = key Or item.SubItems(2).Text = key
+                       Next
+                   End Sub
+        Dim shown As String = ""
+        Answer(Sub(f)
+                   With Forms.frmPartSetup
+                       .cmdNewVendor.PerformClick()
+                       pick("Main Street")
+                       .cmdEditVendor.PerformClick()
+                       pick("555-0102")
+                       .cmdEditVendor.PerformClick()
+                       pick("555-0102")
+                       .cmdDelVendor.PerformClick()
+                   End With
+                   Press(f, "Done")
+               End Sub,
+               Sub(f)
+                   Forms.frmNewVendor.txtVendor.Text = "Parts Plus"
+                   Forms.frmNewVendor.txtLocation.Text = "Main Street"
+                   Press(f, "Add")
+               End Sub,
+               Sub(f)
+                   Forms.frmNewVendor.txtContact.Text = "555-0100"
+                   Press(f, "Save")
+                   Assert.False(f.Visible)
+               End Sub,
+               Sub(f)
+                   shown = Forms.frmNewVendor.txtContact.Text
+                   Press(f, "Cancel")
+               End Sub)
+        Run(Forms.Main, "tsbPartSetup_Click")
+        AssertAllAnswered()
+        Assert.Equal("555-0102", shown)
+        Assert.Equal("555-0100", Row("Vendors", "Location = 'Main Street'")("Contact"))
+        Assert.Equal(New Object() {"555-0101"}, DB.Tables("Vendors").Select("Location = 'Oak Avenue'").Select(Function(r) r("Contact")).ToArray())
+    End Sub
+
+    <Fact>
     Sub Customize_ColumnsAndTaskList_ApplyToTheWindowsAndSurviveARestart()
         Fresh()
         AddVehicle("2004", "Honda", "Civic", 52000)
