@@ -570,7 +570,7 @@ Partial Public Class Main
     End Sub
     Private Sub lstPartList_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs) Handles lstPartList.ColumnWidthChanging
         If xActivity.LoadingViewSettings Then Exit Sub
-        lstResults.Columns.Item(e.ColumnIndex).Width = lstPartList.Columns.Item(e.ColumnIndex).Width
+        lstResults.Columns.Item(e.ColumnIndex).Width = e.NewWidth
     End Sub
     Public Sub lstPartList_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles lstPartList.ColumnWidthChanged
         If xActivity.LoadingViewSettings Then Exit Sub
@@ -786,7 +786,7 @@ Partial Public Class Main
         psPartQuickFind_InString_Single = txtFindPart.Text
         Dim blFound As Boolean = False
         For n As Integer = piPartQuickFind_InString_Single To lstPartList.Items.Count - 1
-            For m As Integer = 0 To lstPartList.Columns.Count - 2
+            For m As Integer = 0 To lstPartList.Columns.Count - 1
                 If m = 0 Then
                     If InStr(UCase(lstPartList.Items(n).Text), UCase(psPartQuickFind_InString_Single)) > 0 Then blFound = True
                 Else
@@ -802,7 +802,7 @@ Partial Public Class Main
                     If lstPartList.Items.Item(n).ForeColor <> Color.Blue Then
                         lstPartList.Items.Item(n).ForeColor = Color.Blue
                         lvItem = lstPartList.Items.Item(n).Clone
-                        lvItem.Tag = lstPartList.Items.Item(n).Index
+                        lvItem.Tag = lstPartList.Items.Item(n)
                         lstResults.Items.Add(lvItem)
                     End If
                 End If
@@ -839,7 +839,7 @@ Partial Public Class Main
         Dim n As Integer, m As Integer
         blFound = False
         For n = piPartQuickFind_InString_Multiple To lstPartList.Items.Count - 1
-            For m = 0 To lstPartList.Columns.Count - 2
+            For m = 0 To lstPartList.Columns.Count - 1
                 If m = 0 Then
                     If InStr(UCase(lstPartList.Items(n).Text), UCase(psPartQuickFind_InString_Multiple)) > 0 Then blFound = True
                 Else
@@ -858,7 +858,7 @@ Partial Public Class Main
             lstResults.Items.Clear()
             For n = 0 To lstPartList.SelectedItems.Count - 1
                 lvItem = lstPartList.SelectedItems.Item(n).Clone
-                lvItem.Tag = lstPartList.SelectedItems.Item(n).Index
+                lvItem.Tag = lstPartList.SelectedItems.Item(n)
                 lstResults.Items.Add(lvItem)
             Next
             lstResults.EndUpdate()
@@ -921,7 +921,7 @@ Partial Public Class Main
                 If lstPartList.Items.Item(m).ForeColor <> Color.Blue Then
                     lstPartList.Items.Item(m).ForeColor = Color.Blue
                     lvItem = lstPartList.Items.Item(m).Clone
-                    lvItem.Tag = lstPartList.Items.Item(m).Index
+                    lvItem.Tag = lstPartList.Items.Item(m)
                     lstResults.Items.Add(lvItem)
                 End If
             End If
@@ -976,7 +976,7 @@ breakOut:
             If xCS.QuickSearchBrowser = True And xCS.QuickSearchSingle = False Then
                 For m = 0 To lstPartList.SelectedItems.Count - 1
                     lvItem = lstPartList.SelectedItems.Item(m).Clone
-                    lvItem.Tag = lstPartList.SelectedItems.Item(m).Index
+                    lvItem.Tag = lstPartList.SelectedItems.Item(m)
                     lstResults.Items.Add(lvItem)
                 Next
                 lstResults.EndUpdate()
@@ -1005,11 +1005,10 @@ breakOut:
         Collapse_QuickFind()
     End Sub
     Private Sub lstResults_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstResults.ItemActivate
-        Dim n As Integer, m As Integer = 0
+        Dim n As Integer
         lstPartList.SelectedItems.Clear()
         For n = 0 To lstResults.SelectedItems.Count - 1
-            m = lstResults.SelectedItems.Item(n).Tag
-            lstPartList.Items.Item(m).Selected = True
+            CType(lstResults.SelectedItems.Item(n).Tag, ListViewItem).Selected = True
         Next
         lstPartList.EnsureVisible(lstPartList.SelectedItems.Item(0).Index)
         lstPartList_Click(Me, Nothing)

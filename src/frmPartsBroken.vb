@@ -15,8 +15,10 @@ Partial Public Class frmPartsBroken
     Dim psPartListSortOrder As SortOrder
 
     Private Sub frmPartsBroken_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing only hides the form, so this instance and its fields (sort column, search text
-        ' and positions, cached part) stay alive between showings.
+        ' Closing by the user only hides the form, so this instance and its fields (sort column,
+        ' search text and positions, cached part) stay alive between showings. An application
+        ' exit or a Windows shutdown closes it.
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub
@@ -88,7 +90,7 @@ Partial Public Class frmPartsBroken
         ' Clearing is skipped while a delete runs or before startup finishes. The value column is
         ' reset to 60 so the next AutoResize starts from a narrow width.
         If pbDeleteInProgress = True Or pbStartupComplete = False Then Exit Sub
-        If lstPartInfo.Items.Count > 0 Then
+        If lstPartInfo.Items.Count > 0 Or lstPartInfo2.Items.Count > 0 Then
             lstPartInfo.Items.Clear()
             lstPartInfo.Columns.Item(1).Width = 60
             lstPartInfo2.Items.Clear()
@@ -199,7 +201,7 @@ Partial Public Class frmPartsBroken
     ''' </summary>
     Private Sub lstPartList_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs) Handles lstPartList.ColumnWidthChanging
         If xActivity.LoadingViewSettings Then Exit Sub
-        lstResults.Columns.Item(e.ColumnIndex).Width = lstPartList.Columns.Item(e.ColumnIndex).Width
+        lstResults.Columns.Item(e.ColumnIndex).Width = e.NewWidth
     End Sub
     Public Sub lstPartList_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles lstPartList.ColumnWidthChanged
         If xActivity.LoadingViewSettings Then Exit Sub
@@ -662,10 +664,9 @@ Partial Public Class frmPartsBroken
         psBrokenPartQuickFind_InString_Single = txtFindPart.Text
         Dim blFound As Boolean = False
         For n As Integer = piBrokenPartQuickFind_InString_Single To lstPartList.Items.Count - 1
-            ' Columns run from 0 to Count - 2, so the last column is never searched. With the five
-            ' designer columns, only 0 through 3 are checked. Matching is case-insensitive through
+            ' Every column is searched, 0 to Count - 1. Matching is case-insensitive through
             ' UCase.
-            For m As Integer = 0 To lstPartList.Columns.Count - 2
+            For m As Integer = 0 To lstPartList.Columns.Count - 1
                 If m = 0 Then
                     If InStr(UCase(lstPartList.Items(n).Text), UCase(psBrokenPartQuickFind_InString_Single)) > 0 Then blFound = True
                 Else
@@ -683,7 +684,7 @@ Partial Public Class frmPartsBroken
                     If lstPartList.Items.Item(n).ForeColor <> Color.Blue Then
                         lstPartList.Items.Item(n).ForeColor = Color.Blue
                         lvItem = lstPartList.Items.Item(n).Clone
-                        lvItem.Tag = lstPartList.Items.Item(n).Index
+                        lvItem.Tag = lstPartList.Items.Item(n)
                         lstResults.Items.Add(lvItem)
                     End If
                 End If
@@ -721,7 +722,7 @@ Partial Public Class frmPartsBroken
         Dim n As Integer, m As Integer
         blFound = False
         For n = piBrokenPartQuickFind_InString_Multiple To lstPartList.Items.Count - 1
-            For m = 0 To lstPartList.Columns.Count - 2
+            For m = 0 To lstPartList.Columns.Count - 1
                 If m = 0 Then
                     If InStr(UCase(lstPartList.Items(n).Text), UCase(psBrokenPartQuickFind_InString_Multiple)) > 0 Then blFound = True
                 Else
@@ -735,14 +736,14 @@ Partial Public Class frmPartsBroken
             End If
         Next
         ' The results list is rebuilt from the final selection. Each clone carries its lstPartList
-        ' row index in Tag for lstResults_ItemActivate.
+        ' item in Tag for lstResults_ItemActivate.
         If xCS.QuickSearchBrowser = True And xCS.QuickSearchSingle = False Then
             lvItem = New ListViewItem
             lstResults.BeginUpdate()
             lstResults.Items.Clear()
             For n = 0 To lstPartList.SelectedItems.Count - 1
                 lvItem = lstPartList.SelectedItems.Item(n).Clone
-                lvItem.Tag = lstPartList.SelectedItems.Item(n).Index
+                lvItem.Tag = lstPartList.SelectedItems.Item(n)
                 lstResults.Items.Add(lvItem)
             Next
             lstResults.EndUpdate()
@@ -813,7 +814,7 @@ Partial Public Class frmPartsBroken
                 If lstPartList.Items.Item(m).ForeColor <> Color.Blue Then
                     lstPartList.Items.Item(m).ForeColor = Color.Blue
                     lvItem = lstPartList.Items.Item(m).Clone
-                    lvItem.Tag = lstPartList.Items.Item(m).Index
+                    lvItem.Tag = lstPartList.Items.Item(m)
                     lstResults.Items.Add(lvItem)
                 End If
             End If
@@ -872,7 +873,7 @@ breakOut:
             If xCS.QuickSearchBrowser = True And xCS.QuickSearchSingle = False Then
                 For m = 0 To lstPartList.SelectedItems.Count - 1
                     lvItem = lstPartList.SelectedItems.Item(m).Clone
-                    lvItem.Tag = lstPartList.SelectedItems.Item(m).Index
+                    lvItem.Tag = lstPartList.SelectedItems.Item(m)
                     lstResults.Items.Add(lvItem)
                 Next
                 lstResults.EndUpdate()
@@ -897,14 +898,12 @@ breakOut:
         lstResults_ItemActivate(Me, Nothing)
     End Sub
     Private Sub lstResults_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstResults.ItemActivate
-        Dim n As Integer, m As Integer = 0
+        Dim n As Integer
         lstPartList.SelectedItems.Clear()
         For n = 0 To lstResults.SelectedItems.Count - 1
-            ' Tag is the row index in lstPartList when the search ran, not a part ID. Any sort,
-            ' reload or delete of lstPartList afterwards makes these indices point at other rows
-            ' or past the end.
-            m = lstResults.SelectedItems.Item(n).Tag
-            lstPartList.Items.Item(m).Selected = True
+            ' Tag is the lstPartList item the result was cloned from, so a sort of lstPartList
+            ' afterwards still selects the same part.
+            CType(lstResults.SelectedItems.Item(n).Tag, ListViewItem).Selected = True
         Next
         lstPartList.EnsureVisible(lstPartList.SelectedItems.Item(0).Index)
         lstPartList_Click(Me, Nothing)

@@ -1158,6 +1158,11 @@ BuildEmpty:
                         oneline.SubItems.Add(GetBrokenPartItem(RowPart, .Columns(i).Text, 0))
                     End If
                 Next i
+                oneline.Tag = RowPart.Item("ID")
+                oneline.ImageIndex = 0
+                .Items.Add(oneline)
+                xCV.NumberOfBrokenParts += 1
+                oneline = New ListViewItem
 
                 If Main.PB1.Visible = True Then
                     Main.PB1.PerformStep()
@@ -1445,7 +1450,7 @@ BuildEmpty:
     Public Sub Clear_PartInfo()
         ' Skipped during a delete, so the info panes are not cleared mid-operation.
         If pbDeleteInProgress = True Then Exit Sub
-        If Main.lstPartInfo.Items.Count > 0 Then
+        If Main.lstPartInfo.Items.Count > 0 Or Main.lstPartInfo2.Items.Count > 0 Then
             With Main
                 .lstPartInfo.Items.Clear()
                 .lstPartInfo.Columns(1).Width = 60

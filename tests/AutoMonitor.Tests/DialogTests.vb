@@ -96,6 +96,8 @@ Public Class DialogTests
         AddBrokenPart("Fuel Pump", "")
         AddBrokenPart("Starter", "")
         Assert.Equal(2, Forms.frmPartsBroken.lstPartList.Items.Count)
+        Load_VehicleBrokenParts_Main()
+        Assert.Equal(2, Forms.frmPartsBroken.lstPartList.Items.Count)
         SelectBroken("Starter")
         Answer(Sub(f)
                    Forms.frmNewBrokenPart.txtPartName.Text = "Starter Motor"
@@ -147,6 +149,14 @@ Public Class DialogTests
             Run(Forms.frmPartsBroken, "tsbFind_Click")
             Assert.Equal(1, .lstResults.Items.Count)
             Assert.Equal("Water Pump", .lstPartList.SelectedItems(0).Text)
+            ' A result still picks its own part after the list is sorted again.
+            .txtFindPart.Text = "a"
+            Run(Forms.frmPartsBroken, "tsbFind_Click")
+            Run(.lstPartList, Forms.frmPartsBroken, "lstPartList_ColumnClick", New ColumnClickEventArgs(0))
+            .lstResults.SelectedItems.Clear()
+            .lstResults.Items(0).Selected = True
+            Run(Forms.frmPartsBroken, "lstResults_Click", EventArgs.Empty)
+            Assert.Equal(.lstResults.Items(0).Text, .lstPartList.SelectedItems(0).Text)
             .QuickFindToolStripMenuItem.Checked = False
             Answer(Button("Done"), Sub(f)
                                        Assert.Equal("TabPage3", Forms.frmCustomize.TabControl1.SelectedTab.Name)
@@ -155,7 +165,13 @@ Public Class DialogTests
             Run(Forms.frmPartsBroken, "tsbPartSetup_Click")
             Run(Forms.frmPartsBroken, "tsbPartView_Click")
             AssertAllAnswered()
-            .Hide()
+            ' The user's close only hides the window; an application exit is let through.
+            Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Run(Forms.frmPartsBroken, "frmPartsBroken_FormClosing", closing)
+            Assert.True(closing.Cancel And Not .Visible)
+            closing = New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+            Run(Forms.frmPartsBroken, "frmPartsBroken_FormClosing", closing)
+            Assert.False(closing.Cancel)
         End With
     End Sub
 
