@@ -91,7 +91,7 @@ Public Class Updater
                         MsgBox(My.Application.Info.Title & " v" & strUpdateVersion & " was saved to the following location:" & vbNewLine & strUpdateSaveFile, MsgBoxStyle.Information)
                     End If
                 Catch ex As Exception
-                    If ex.Message = "The operation was canceled." Then
+                    If TypeOf ex Is OperationCanceledException Then
                         'The user pressed cancel, delete the file and ignore all errors
                         Try
                             IO.File.Delete(strUpdateSaveFile)

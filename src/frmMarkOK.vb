@@ -121,7 +121,7 @@ Public Class frmMarkOK
                 ToolTip1.Active = True
                 ToolTip1.Show("Warning must be between 1 and 99", txtWarn)
                 Exit Function
-            ElseIf CSng(txtWarn.Text) < 0 Or CSng(txtWarn.Text) > 99 Or txtWarn.Text = "" Or Not IsNumeric(txtWarn.Text) Then
+            ElseIf CSng(txtWarn.Text) < 1 Or CSng(txtWarn.Text) > 99 Or txtWarn.Text = "" Or Not IsNumeric(txtWarn.Text) Then
                 txtWarn.Focus()
                 ToolTip1.Active = True
                 ToolTip1.Show("Warning must be between 1 and 99", txtWarn)

@@ -275,6 +275,7 @@ Public Class frmNewBrokenPart
             ' key.
             If IsNothing(rwPart) = True Then
                 MsgBox("Part could not be found", MsgBoxStyle.Information, "Edit Broken Part")
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
 
@@ -501,10 +502,10 @@ Public Class frmNewBrokenPart
     'Start DateInstalled
 #Region "DateInstalled"
     Private Sub txtDateInstalled_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDateInstalled.TextChanged
-        ' PartAge is given only the install date here. Any error in it or in the date leaves
-        ' Actual Age blank.
+        ' The age runs to the break date, by the same rules as txtDateBroken_TextChanged. Any
+        ' error in it or in the date leaves Actual Age blank.
         On Error GoTo L0
-        txtAge.Text = PartAge(txtDateInstalled.Text)
+        txtDateBroken_TextChanged(sender, e)
         Exit Sub
 L0:
         txtAge.Text = ""
@@ -601,9 +602,9 @@ L0:
     End Sub
     Private Sub txtStartingMileage_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStartingMileage.TextChanged
         On Error GoTo L0
-        ' Miles on part is only computed when the starting mileage is between 0 and the vehicle's
-        ' current mileage. Otherwise it is cleared.
-        If CSng(txtStartingMileage.Text) >= 0 And CSng(txtStartingMileage.Text) <= xCV.CurrentMileage Then
+        ' Miles on part is only computed when the starting mileage is between 0 and both the
+        ' vehicle's current mileage and the ending mileage. Otherwise it is cleared.
+        If CSng(txtStartingMileage.Text) >= 0 And CSng(txtStartingMileage.Text) <= xCV.CurrentMileage And CSng(txtStartingMileage.Text) <= CSng(txtEndingMileage.Text) Then
             txtMilesOnPart.Text = Format(CSng(txtEndingMileage.Text) - CSng(txtStartingMileage.Text), "###,##0")
         Else
             GoTo L0

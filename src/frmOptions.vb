@@ -109,7 +109,7 @@ Public Class frmOptions
         RegOptions.SetValue("QuickSearchAlways", rbQuickBrowseAlwaysShow.Checked)
         RegOptions.SetValue("QuickSearchAnimate", cbQuickBrowseAnimate.Checked)
         RegOptions.SetValue("QuickSearchAnimateSpeed", udAnimate.Value)
-        RegOptions.SetValue("QuickSearchConditional", cbColorResults.Checked)
+        RegOptions.SetValue("QuickSearchConditional", rbQuickBrowseConditionalShow.Checked)
         RegOptions.SetValue("QuickSearchResultsFound", CInt(txtResultsFound.Text))
         RegOptions.SetValue("QuickSearchPartsListed", CInt(txtPartsListed.Text))
 

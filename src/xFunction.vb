@@ -545,7 +545,7 @@ Error_Handler:
     End Function
     Function Ask_DeleteParts() As Boolean
         Dim Response As MsgBoxResult = MsgBox("Are you sure you want to remove all selected parts ?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Remove Part")
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Remove Part")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -556,7 +556,7 @@ Error_Handler:
         ' The title reads SelectedItems(0) from frmPartsBroken.lstPartList, so at least one broken
         ' part must be selected before calling.
         Dim Response As MsgBoxResult = MsgBox("Are you sure you want to permanently delete this broken part ?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, frmPartsBroken.lstPartList.SelectedItems(0).Text)
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, frmPartsBroken.lstPartList.SelectedItems(0).Text)
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -565,7 +565,7 @@ Error_Handler:
     End Function
     Function Ask_DeleteBrokenParts() As Boolean
         Dim Response As MsgBoxResult = MsgBox("Are you sure you want to permanently delete all selected parts ?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Confirm Delete")
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm Delete")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -576,7 +576,7 @@ Error_Handler:
         Dim Response As MsgBoxResult = MsgBox("This will mark the part as broken, and stop counting mileage on it." & vbCrLf & _
                                 "It will be moved to the Broken Parts section for records." & vbCrLf & _
                                 "Are you sure you want to do this?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Confirm Broken Part")
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm Broken Part")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -587,7 +587,7 @@ Error_Handler:
         Dim Response As MsgBoxResult = MsgBox("This will restore the broken part to its original condition." & vbCrLf & _
                                 "This is an exact reversal as if it had not broken at all." & vbCrLf & _
                                 "Are you sure you want to do this?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Confirm Restore")
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm Restore")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -598,7 +598,7 @@ Error_Handler:
         Dim Response As MsgBoxResult = MsgBox("This will install a new replacement part." & vbCrLf & _
                                 "The broken part will remain for records." & vbCrLf & _
                                 "Are you sure you want to do this?", _
-                             MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Confirm Replacement Part")
+                             MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Confirm Replacement Part")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -610,7 +610,7 @@ Error_Handler:
         ' all of that vehicle's child rows.
         Dim Response As MsgBoxResult = MsgBox("This will remove all associated items." & vbCrLf & _
                                               "Are you sure you want to remove '" & xCV.Name & "' ?", _
-                                               MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Remove Vehicle")
+                                               MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Remove Vehicle")
         If Response = MsgBoxResult.Yes Then
             Return True
         ElseIf Response = MsgBoxResult.No Then
@@ -620,7 +620,7 @@ Error_Handler:
     Function Ask_ClearOil() As Boolean
         Dim Response As MsgBoxResult = MsgBox("This will permanently remove all oil history." & vbCrLf & _
                                               "Are you sure you want to do this ?", _
-                                               MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Clear Oil History")
+                                               MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Clear Oil History")
         If Response = MsgBoxResult.Yes Then
             Return True
         ElseIf Response = MsgBoxResult.No Then
@@ -631,7 +631,7 @@ Error_Handler:
         Dim Response As MsgBoxResult = MsgBox("This is an old and incompatible database." & vbCrLf & _
                                               "Auto Monitor can convert this database to be compatible." & vbCrLf & _
                                               "Would you like to do this now? (This action cannot be reversed)", _
-                                               MsgBoxStyle.Question & MsgBoxStyle.YesNo, "Convert Database")
+                                               MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Convert Database")
         If Response = MsgBoxResult.Yes Then
             Return True
         Else
@@ -1082,7 +1082,7 @@ Error_Handler:
                             Return xCP.HasDuration
                         Case "Duration" '// Duration
                             If xCP.HasDuration = False Then Return ""
-                            Return Format(Row.Item("Duration"), "###,##0")
+                            Return Format(xCP.Duration, "###,##0")
                         Case "Miles Remaining" '// Miles left
                             If xCP.HasDuration = False Then Return ""
                             Return Format(xCP.Duration - (CSng(xCV.CurrentMileage) - CSng(xCP.StartingMileage)), "###,##0")
