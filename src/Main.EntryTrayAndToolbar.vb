@@ -387,7 +387,7 @@ L0:
 
     End Sub
 
-    Private Sub DeleteHighlightedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTask_DeleteHighlighted.Click
+    Private Sub mnuTask_DeleteHighlighted_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTask_DeleteHighlighted.Click
         Call Delete_HighLightedTasks()
     End Sub
 
@@ -533,7 +533,7 @@ L0:
         ' The timer is one-shot: it turns itself off after the first tick.
         TimerSystemTray.Enabled = False
     End Sub
-    Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles mnuOpenMain.Click
+    Private Sub mnuOpenMain_Click(sender As System.Object, e As System.EventArgs) Handles mnuOpenMain.Click
         Call NotifyIcon1_MouseDoubleClick(Me, Nothing)
     End Sub
 

@@ -19,7 +19,7 @@ Public Class Updater
             bwUpdater.RunWorkerAsync(intWait)
         End If
     End Sub
-    Private Shared Sub bwCheckUpdate_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwUpdater.DoWork
+    Private Shared Sub bwUpdater_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bwUpdater.DoWork
         'This function must be run in a seperate thread in order to
         'prevent the application from freezing and to prevent the
         'application from exiting

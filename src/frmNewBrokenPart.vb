@@ -2,7 +2,7 @@ Imports AutoMonitor.xDeclare
 
 Public Class frmNewBrokenPart
 #Region "Form and Control Events"
-    Private Sub frmMarkBroken_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNewBrokenPart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Label14.Visible = xCS.ShowPartTimes
         Me.Label18.Visible = xCS.ShowPartTimes
@@ -107,7 +107,7 @@ Public Class frmNewBrokenPart
                 Me.lblModified.Text = xBP.Modified
         End Select
     End Sub
-    Private Sub frmMarkBroken_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmNewBrokenPart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.txtPartName.Focus()
     End Sub
 #End Region

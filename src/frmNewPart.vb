@@ -93,7 +93,7 @@ Public Class frmNewPart
         lblCreated.Text = ""
         lblModified.Text = ""
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNewPart_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim partRow, manufacturersRow, vendorRow, j As DataRow
         Label6.Visible = xCS.ShowPartTimes
         Label16.Visible = xCS.ShowPartTimes

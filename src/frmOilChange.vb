@@ -210,7 +210,7 @@ Finish:
 #End Region
 
 #Region "Control - Leave"
-    Private Sub txtAllTexboxes_GotFocus(sender As Object, e As System.EventArgs) Handles txtStartingMileage.GotFocus, txtLifeTime.GotFocus, txtDateChanged.GotFocus
+    Private Sub txtAllTextbox_GotFocus(sender As Object, e As System.EventArgs) Handles txtStartingMileage.GotFocus, txtLifeTime.GotFocus, txtDateChanged.GotFocus
         ' SelectAll is delayed 10 ms to TimerGotFocus_Tick, because a selection made directly in
         ' GotFocus is lost when a mouse click places the caret.
         TimerGotFocus.Enabled = True
@@ -304,7 +304,7 @@ BadData:
         Label7.Text = "Miles Remaining"
         txtMilesLeft.ForeColor = Color.Black
     End Sub
-    Private Sub txtoldMilesLeft_TextChanged(sender As Object, e As System.EventArgs) Handles txtOldMilesLeft.TextChanged
+    Private Sub txtOldMilesLeft_TextChanged(sender As Object, e As System.EventArgs) Handles txtOldMilesLeft.TextChanged
         On Error GoTo BadData
         With txtOldMilesLeft
             If CSng(.Text) < 0 Then

@@ -46,7 +46,7 @@ Partial Public Class frmPartsBroken
         lstPartInfo.Width = (GroupBox5.Width * 0.5) - 10
         lstPartInfo2.Width = (GroupBox5.Width * 0.5) - 10
         lstPartInfo2.Left = lstPartInfo.Left + lstPartInfo.Width + 8
-        ' Centering is only offered in the Normal window state. ToolStripButton1_Click checks the
+        ' Centering is only offered in the Normal window state. tsbCenterScreen_Click checks the
         ' same condition.
         If Me.WindowState <> FormWindowState.Normal Then
             tsbCenterScreen.Enabled = False
@@ -1101,7 +1101,7 @@ breakOut:
         ValueSelectedParts()
     End Sub
 #Region "CenterToScreen"
-    Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCenterScreen.Click
+    Private Sub tsbCenterScreen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbCenterScreen.Click
         If Me.WindowState = FormWindowState.Normal Then Me.CenterToScreen()
     End Sub
 #End Region

@@ -73,7 +73,7 @@ Public Class MileageOilTaskTests
             .lstTasks.Items(0).Selected = True
             Assert.Equal(1, .lstTasks.Items.Count)
             Assert.Equal(1, .lstTasks.SelectedItems.Count)
-            Run(Forms.Main, "DeleteHighlightedToolStripMenuItem_Click")
+            Run(Forms.Main, "mnuTask_DeleteHighlighted_Click")
             Assert.Empty(DB.Tables("Tasks").Rows)
         End With
     End Sub
