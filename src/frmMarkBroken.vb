@@ -175,8 +175,6 @@ Public Class frmMarkBroken
 
             If Ask_BrokenPart() Then
 
-                Dim oldPN As String = txtPartName.Text
-
                 Dim xBP As DataRow = DB.Tables("BrokenParts").NewRow
 
                 xBP("Vehicle") = xCV.ID

@@ -168,7 +168,6 @@ Public Class frmMarkOK
 
         If InfoValid() = True Then
             If Ask_RestorePart() = True Then
-                Dim xPartName As String = txtPartName.Text
                 Dim xPartsRow As DataRow = DB.Tables("Parts").NewRow()
 
                 xPartsRow.Item("Vehicle") = xCV.ID

@@ -38,7 +38,6 @@ Tryagain:
         Dim psSettingsRootPath As String = "Software\Example Vendor\Auto Monitor\Settings"
         Dim psOptionsRootPath As String = "Software\Example Vendor\Auto Monitor\Options"
 
-        Dim psAppVersion As String = My.Application.Info.Version.Major
         ' Keys are opened writable because settings are written back through these same handles.
         RegSettings = My.Computer.Registry.CurrentUser.OpenSubKey(psSettingsRootPath, True)
         RegPLC = My.Computer.Registry.CurrentUser.OpenSubKey(psSettingsRootPath & "\PartListColumns", True)
@@ -457,9 +456,6 @@ BuildEmpty:
     End Function
 
     Public Sub AddTask()
-        Dim Line As New ListViewItem
-        Dim TaskList As New ListViewItem.ListViewSubItemCollection(Line)
-
         Dim Row As DataRow = DB.Tables("Tasks").NewRow
         Row.Item("Vehicle") = xCV.ID
         ' The task text is trimmed, and new tasks start undated-complete as False with today's
@@ -902,7 +898,7 @@ BuildEmpty:
 
         Dim SortColumn As Integer = CInt(RegSettings.GetValue("SortColumn", 0))
         Dim SortOrder As SortOrder = CType(RegSettings.GetValue("SortOrder", 1), SortOrder)
-        Dim oneline As New ListViewItem, a(3) As String
+        Dim oneline As New ListViewItem
         Dim pimage_index As Integer = 0
 
         Dim i As Integer
@@ -1019,7 +1015,6 @@ BuildEmpty:
         If pbDeleteInProgress = True Then Exit Sub
         Dim i As Integer
         Dim RowPart As DataRow
-        Dim a(3) As String
         Dim oneline As New ListViewItem
 
         frmPartsBroken.Clear_PartInfo()
@@ -1118,7 +1113,6 @@ BuildEmpty:
         If pbDeleteInProgress = True Then Exit Sub
         Dim SortColumn As Integer = CInt(RegSettings.GetValue("SortColumn", 0))
         Dim SortOrder As SortOrder = CType(RegSettings.GetValue("SortOrder", 1), SortOrder)
-        Dim a(3) As String
         Dim oneline As New ListViewItem
 
         frmPartsBroken.Clear_PartInfo()
