@@ -175,6 +175,7 @@ Partial Public Class Main
             RegSettings.SetValue("WindowHeight", Me.Height)
             RegSettings.SetValue("WindowLeft", Me.Left)
             RegSettings.SetValue("WindowTop", Me.Top)
+            RegSettings.Flush()
         End If
         NotifyIcon1.Visible = False
     End Sub
